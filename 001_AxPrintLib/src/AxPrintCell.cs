@@ -1196,6 +1196,27 @@ namespace AxPrintLib
         }
 
         /// <summary>
+        /// Off Windows, AxHost cannot create an ActiveX control, so the class that answers to the
+        /// control's ProgID is made instead. A failure leaves ocx null, as in AttachInterfaces.
+        /// </summary>
+        protected override void CreateHandle()
+        {
+            if (Environment.OSVersion.Platform == PlatformID.Win32NT)
+            {
+                base.CreateHandle();
+                return;
+            }
+
+            try
+            {
+                this.ocx = this.ocx ?? (PrintLib._PrintCell)Microsoft.VisualBasic.Interaction.CreateObject("PrintLib.PrintCell");
+            }
+            catch (Exception)
+            {
+            }
+        }
+
+        /// <summary>
         /// AxHost calls this once the underlying control has been created. If the cast fails, the
         /// exception is swallowed and ocx stays null. Every later member call then throws
         /// InvalidActiveXStateException.

@@ -94,6 +94,9 @@ namespace PrintLib
     [ComImport]
     public class PrintCellClass : _PrintCell, PrintCell, __PrintCell_Event
     {
+        [SpecialName]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void _VtblGap7_482();
         /// <summary>
         /// Every extern body is supplied by the runtime, which forwards the call to the COM object.
         /// DispIds, parameter order and MarshalAs types must match the component's type library; a
@@ -396,5 +399,45 @@ namespace PrintLib
         [DispId(1610809429)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern int SetPaperSize([In][MarshalAs(UnmanagedType.I2)] short intPaperSize);
+        [DispId(1745027072)]
+        public virtual extern bool AlwayShow { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)][param: In] set; }
+        [DispId(1745027073)]
+        public virtual extern float CellRowHeight { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)][param: In] set; }
+        [DispId(1745027074)]
+        public virtual extern bool WordWrap { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)][param: In] set; }
+        [DispId(1745027075)]
+        [ComAliasName("stdole.OLE_COLOR")] public virtual extern uint PaperBackColor { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)][param: In] set; }
+        [DispId(1745027076)]
+        [ComAliasName("stdole.OLE_COLOR")] public virtual extern uint DefaultBoderColor { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)][param: In] set; }
+        [DispId(1745027077)]
+        public virtual extern StdFont DefaultFont { [MethodImpl(MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)] get; [MethodImpl(MethodImplOptions.InternalCall)][param: In, MarshalAs(UnmanagedType.Interface)] set; }
+        [DispId(1745027078)]
+        [ComAliasName("stdole.OLE_COLOR")] public virtual extern uint DefaultBackColor { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)][param: In] set; }
+        [DispId(1745027079)]
+        public virtual extern bool ShowLeftHeader { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)][param: In] set; }
+        [DispId(1745027080)]
+        public virtual extern bool ShowTopHeader { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)][param: In] set; }
+        [DispId(1745027081)]
+        public virtual extern bool ShowGrid { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)][param: In] set; }
+        [DispId(1745027082)]
+        public virtual extern bool HeightCenter { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)][param: In] set; }
+        [DispId(1745027083)]
+        public virtual extern bool WidthCenter { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)][param: In] set; }
+        [DispId(1745027084)]
+        public virtual extern float DefaultColWidth { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)][param: In] set; }
+        [DispId(1745027085)]
+        public virtual extern float DefaultRowHeight { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)][param: In] set; }
+        [DispId(1745027086)]
+        public virtual extern float PaperHeight { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)][param: In] set; }
+        [DispId(1745027087)]
+        public virtual extern float PaperWidth { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)][param: In] set; }
+        [DispId(1745027088)]
+        public virtual extern intOrientation Orientation { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)][param: In] set; }
+        [DispId(1745027089)]
+        public virtual extern intPaperSize PaperSize { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)][param: In] set; }
+        [DispId(1745027090)]
+        public virtual extern intUnit Unit { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)][param: In] set; }
+        [DispId(1745027091)]
+        public virtual extern bool ShowTopHeaderAlway { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)][param: In] set; }
     }
 }

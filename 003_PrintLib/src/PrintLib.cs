@@ -163,6 +163,103 @@ namespace PrintLib
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall), DispId(1610809429)]
         int SetPaperSize([In] short intPaperSize);
+        // The properties follow the methods in the vtable, in the order of their DispIds.
+        [DispId(1745027072)]
+        bool AlwayShow { [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027072)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027072)][param: In] set; }
+        [DispId(1745027073)]
+        float CellRowHeight { [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027073)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027073)][param: In] set; }
+        [DispId(1745027074)]
+        bool WordWrap { [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027074)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027074)][param: In] set; }
+        [DispId(1745027075)]
+        [ComAliasName("stdole.OLE_COLOR")] uint PaperBackColor { [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027075)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027075)][param: In] set; }
+        [DispId(1745027076)]
+        [ComAliasName("stdole.OLE_COLOR")] uint DefaultBoderColor { [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027076)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027076)][param: In] set; }
+        [DispId(1745027077)]
+        stdole.StdFont DefaultFont { [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027077)][return: MarshalAs(UnmanagedType.Interface)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027077)][param: In, MarshalAs(UnmanagedType.Interface)] set; }
+        [DispId(1745027078)]
+        [ComAliasName("stdole.OLE_COLOR")] uint DefaultBackColor { [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027078)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027078)][param: In] set; }
+        [DispId(1745027079)]
+        bool ShowLeftHeader { [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027079)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027079)][param: In] set; }
+        [DispId(1745027080)]
+        bool ShowTopHeader { [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027080)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027080)][param: In] set; }
+        [DispId(1745027081)]
+        bool ShowGrid { [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027081)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027081)][param: In] set; }
+        [DispId(1745027082)]
+        bool HeightCenter { [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027082)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027082)][param: In] set; }
+        [DispId(1745027083)]
+        bool WidthCenter { [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027083)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027083)][param: In] set; }
+        [DispId(1745027084)]
+        float DefaultColWidth { [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027084)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027084)][param: In] set; }
+        [DispId(1745027085)]
+        float DefaultRowHeight { [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027085)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027085)][param: In] set; }
+        [DispId(1745027086)]
+        float PaperHeight { [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027086)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027086)][param: In] set; }
+        [DispId(1745027087)]
+        float PaperWidth { [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027087)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027087)][param: In] set; }
+        [DispId(1745027088)]
+        intOrientation Orientation { [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027088)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027088)][param: In] set; }
+        [DispId(1745027089)]
+        intPaperSize PaperSize { [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027089)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027089)][param: In] set; }
+        [DispId(1745027090)]
+        intUnit Unit { [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027090)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027090)][param: In] set; }
+        [DispId(1745027091)]
+        bool ShowTopHeaderAlway { [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027091)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(1745027091)][param: In] set; }
+    }
+
+    /// <summary>
+    /// Cell alignment codes for SetCellText and the alignment setters.
+    /// </summary>
+    public enum eAlign
+    {
+        CENTER = 4
+    }
+
+    /// <summary>
+    /// Picture alignment codes for SetCellPictureFile.
+    /// </summary>
+    public enum ePicture
+    {
+        CENTER = 4
+    }
+
+    /// <summary>
+    /// Font style bits for SetCellFontStyle.
+    /// </summary>
+    public enum FontStyleConstants
+    {
+        BOLD = 1
+    }
+
+    /// <summary>
+    /// Line styles for DrawGridLine and SetCellBoder.
+    /// </summary>
+    public enum LineStyleConstants
+    {
+        SOLID = 0
+    }
+
+    /// <summary>
+    /// The coclass interface: what "new PrintCell()" creates is a PrintCellClass.
+    /// </summary>
+    [ComImport, Guid("9C7D7823-849B-46D1-993F-3FDCBD083B32"), CoClass(typeof(PrintCellClass))]
+    public interface PrintCell : _PrintCell, __PrintCell_Event
+    {
+    }
+
+    /// <summary>
+    /// The control's outgoing event interface. The samples handle no event, so it declares none.
+    /// </summary>
+    [ComImport, Guid("C1D5BCAD-0E88-4578-B47B-DF2AE43B971C"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType(TypeLibTypeFlags.FHidden)]
+    public interface __PrintCell
+    {
+    }
+
+    /// <summary>
+    /// The .NET side of __PrintCell's connection point, served by __PrintCell_EventProvider.
+    /// </summary>
+    [ComEventInterface(typeof(__PrintCell), typeof(__PrintCell_EventProvider)), ComVisible(false)]
+    public interface __PrintCell_Event
+    {
     }
 
     /// <summary>

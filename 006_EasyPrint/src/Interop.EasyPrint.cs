@@ -263,6 +263,14 @@ namespace EasyPrint {
   }
 
   /// <summary>
+  /// The control's outgoing event interface, which AxEasyPrint's event sink implements. The
+  /// samples handle no event, so it declares none.
+  /// </summary>
+  [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
+  public interface __PrintCell {
+  }
+
+  /// <summary>
   /// Erect is 0 and Horizontal is 1; keep the order for the same reason as the other enums.
   /// </summary>
   [Guid("D1C81315-78AC-4009-B794-E421711F201C")]
