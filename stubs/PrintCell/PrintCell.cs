@@ -389,7 +389,7 @@ namespace PrintCellStandIn
         // they change on the page.
         public bool AlwayShow { get; set; }
         public float CellRowHeight { get; set; }
-        public bool WordWrap { get; set; } = true;
+        public bool WordWrap { get; set; }
         public uint PaperBackColor { get; set; } = 0xFFFFFF;
         /// <summary>The colour of the lines that ShowGrid draws.</summary>
         public uint DefaultBoderColor { get; set; } = 0xC0C0C0;
