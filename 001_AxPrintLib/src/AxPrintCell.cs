@@ -15,9 +15,9 @@ namespace AxPrintLib
     public class AxPrintCell : AxHost
     {
         /// <summary>
-        /// This stays null until the control's handle exists and AttachInterfaces has run. It also
-        /// stays null if that cast failed, because the failure is swallowed there. Every member
-        /// checks it before use.
+        /// This stays null until the control's handle exists and AttachInterfaces has run (off
+        /// Windows, until CreateHandle has made the control). It also stays null if that failed,
+        /// because the failure is swallowed there. Every member checks it before use.
         /// </summary>
         private PrintLib._PrintCell ocx;
         /// <summary>

@@ -107,6 +107,16 @@ namespace PrintCellStandIn
                 tabs.TabPages.Add(tab);
             }
             tabs.Selecting += (s, e) => e.Cancel = e.TabPage != null && !e.TabPage.Enabled;
+            // A disabled tab shows its title greyed.
+            tabs.DrawMode = TabDrawMode.OwnerDrawFixed;
+            tabs.DrawItem += (s, e) =>
+            {
+                var tab = tabs.TabPages[e.Index];
+                var box = e.Bounds;
+                if (tab.ImageIndex >= 0) images.Draw(e.Graphics, box.X + 3, box.Y + (box.Height - 16) / 2, tab.ImageIndex);
+                if (tab.ImageIndex >= 0) box = Rectangle.FromLTRB(box.X + 19, box.Y, box.Right, box.Bottom);
+                TextRenderer.DrawText(e.Graphics, tab.Text, e.Font, box, tab.Enabled ? SystemColors.ControlText : SystemColors.GrayText);
+            };
             tabs.SelectedIndex = Math.Max(0, Array.IndexOf(pc.TabEnabled, true));
             var ok = new Button { Text = "OK", Dock = DockStyle.Bottom, DialogResult = DialogResult.OK };
             Controls.Add(tabs);
