@@ -52,8 +52,6 @@ namespace PrintCellStandIn
             ShowPage(0);
         }
 
-        public int PageCount => renderer.Pages.Count;
-
         private void ShowPage(int index)
         {
             if (index < 0 || index >= renderer.Pages.Count) return;
