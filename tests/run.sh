@@ -4,7 +4,7 @@
 cd "$(dirname "$0")/.." || exit 1
 [ "$1" = --no-build ] || dotnet build PrintCell.sln -nologo -v q || exit 1
 # One virtual display for the whole run.
-[ -n "$UNDER_XVFB" ] || UNDER_XVFB=1 exec xvfb-run -a -s "-screen 0 1280x1024x24" bash tests/run.sh --no-build
+[ -n "$UNDER_XVFB" ] || UNDER_XVFB=1 exec xvfb-run -a -s "-screen 0 1280x1024x24 -noreset" bash tests/run.sh --no-build
 status=0; passed=0; failed=0
 log=$(mktemp)
 for dll in tests/*/bin/Debug/net48/*.Tests.dll; do
