@@ -111,8 +111,11 @@ namespace PrintCellStandIn
             {
                 var tab = tabs.TabPages[e.Index];
                 var box = e.Bounds;
-                if (tab.ImageIndex >= 0) images.Draw(e.Graphics, box.X + 3, box.Y + (box.Height - 16) / 2, tab.ImageIndex);
-                if (tab.ImageIndex >= 0) box = Rectangle.FromLTRB(box.X + 19, box.Y, box.Right, box.Bottom);
+                if (tab.ImageIndex >= 0)
+                {
+                    images.Draw(e.Graphics, box.X + 3, box.Y + (box.Height - 16) / 2, tab.ImageIndex);
+                    box = Rectangle.FromLTRB(box.X + 19, box.Y, box.Right, box.Bottom);
+                }
                 TextRenderer.DrawText(e.Graphics, tab.Text, e.Font, box, tab.Enabled ? SystemColors.ControlText : SystemColors.GrayText);
             };
             tabs.SelectedIndex = Math.Max(0, Array.IndexOf(pc.TabEnabled, true));
