@@ -104,7 +104,7 @@ Public Class frmApplication
 
         ' The picture goes in the top-left cell of the block merged over rows 1-4 and columns
         ' 11-12.
-        PrintCell1.SetCellPictureFile(1, 11, Application.StartupPath & "\\images\\title.ico", 4)
+        PrintCell1.SetCellPictureFile(1, 11, Application.StartupPath & "\images\title.ico", 4)
 
 
         ' Clearing runs after the grid is drawn over the whole table, so that the title row ends

@@ -56,17 +56,17 @@ Public Class frmFeature
         End If
         'TAB页图标更换
         If chkIco1.Checked = iChecked Then
-            PrintCell1.SetTabPictureFile(0, Application.StartupPath & "\\images\\306.ico")
-            PrintCell1.SetTabPictureFile(1, Application.StartupPath & "\\images\\240.ico")
-            PrintCell1.SetTabPictureFile(2, Application.StartupPath & "\\images\\Setting.ico")
+            PrintCell1.SetTabPictureFile(0, Application.StartupPath & "\images\306.ico")
+            PrintCell1.SetTabPictureFile(1, Application.StartupPath & "\images\240.ico")
+            PrintCell1.SetTabPictureFile(2, Application.StartupPath & "\images\Setting.ico")
         End If
         '工具条图标更换
         If chkIco2.Checked = iChecked Then
-            PrintCell1.SetToolBarPictureFile(0, Application.StartupPath & "\\images\\070.ico")
-            PrintCell1.SetToolBarPictureFile(1, Application.StartupPath & "\\images\\240.ico")
-            PrintCell1.SetToolBarPictureFile(2, Application.StartupPath & "\\images\\left.ico")
-            PrintCell1.SetToolBarPictureFile(3, Application.StartupPath & "\\images\\right.ico")
-            PrintCell1.SetToolBarPictureFile(4, Application.StartupPath & "\\images\\241.ico")
+            PrintCell1.SetToolBarPictureFile(0, Application.StartupPath & "\images\070.ico")
+            PrintCell1.SetToolBarPictureFile(1, Application.StartupPath & "\images\240.ico")
+            PrintCell1.SetToolBarPictureFile(2, Application.StartupPath & "\images\left.ico")
+            PrintCell1.SetToolBarPictureFile(3, Application.StartupPath & "\images\right.ico")
+            PrintCell1.SetToolBarPictureFile(4, Application.StartupPath & "\images\241.ico")
         End If
         ' Runs last so the preview opens with every setting made above.
         PrintCell1.PreView(1)
