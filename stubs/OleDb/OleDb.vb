@@ -2,7 +2,7 @@
 ' OleDbConnection.Open always throws). It declares the System.Data.OleDb classes that frmGrid and
 ' its designer use, with only the members they use; VbNetSample compiles it only where the OS isn't
 ' Windows, so Windows keeps the real provider. The database is DataSet XML with its schema (see
-' 005_VbNetSample/DB/nwind.mdb). Fill runs what Jet runs for the SQL frmGrid sends,
+' VbNetSample/DB/nwind.mdb). Fill runs what Jet runs for the SQL frmGrid sends,
 ' "Select * from [name]" ("]]" standing for "]"), and fails like Jet for any other SQL or table.
 Namespace Global.System.Data.OleDb
 
