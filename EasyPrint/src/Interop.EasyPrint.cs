@@ -4,13 +4,12 @@ using stdole;
 
 namespace EasyPrint {
   /// <summary>
-  /// Declared as a dual interface (TypeLibType 4304 sets dispatchable, non-extensible, dual and
-  /// hidden), so calls from .NET go through the vtable, not the DispIds. Members must stay in this
+  /// Declared as a dual interface (dispatchable, non-extensible, dual and hidden), so calls from .NET go through the vtable, not the DispIds. Members must stay in this
   /// order, because moving or inserting one shifts every later slot and calls land on the wrong
   /// method.
   /// </summary>
   [ComImport]
-  [TypeLibType(4304)]
+  [TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable)]
   [Guid("E62ED2E8-97BD-4D1A-BBAB-1DE9FD8D2B47")]
   public interface _PrintCell {
     [DispId(1610809364)]

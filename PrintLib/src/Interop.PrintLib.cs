@@ -33,34 +33,34 @@ namespace PrintLib
         private UCOMIConnectionPoint m_ConnectionPoint;
         private void Init()
         {
-            UCOMIConnectionPoint pCP = (UCOMIConnectionPoint)null;
+            UCOMIConnectionPoint pCP = null;
             // Builds the id of the outgoing event interface whose connection point is looked up.
             // The Guid(byte[]) constructor reads its first three fields little-endian, so the
             // bytes must stay in this exact order; moving any of them produces a different
             // interface id.
             Guid riid = new Guid(new byte[16]
       {
-        (byte) 173,
-        (byte) 188,
-        (byte) 213,
-        (byte) 193,
-        (byte) 136,
-        (byte) 14,
-        (byte) 120,
-        (byte) 69,
-        (byte) 180,
-        (byte) 123,
-        (byte) 223,
-        (byte) 42,
-        (byte) 228,
-        (byte) 59,
-        (byte) 151,
-        (byte) 28
+        173,
+        188,
+        213,
+        193,
+        136,
+        14,
+        120,
+        69,
+        180,
+        123,
+        223,
+        42,
+        228,
+        59,
+        151,
+        28
       });
             // A failing HRESULT from the container surfaces as an exception, which leaves
             // m_ConnectionPoint and m_aEventSinkHelpers unset.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out pCP);
-            this.m_ConnectionPoint = (UCOMIConnectionPoint)pCP;
+            this.m_ConnectionPoint = pCP;
             // The helper list is created here rather than in the constructor, so it only exists
             // after Init has run.
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
@@ -78,19 +78,18 @@ namespace PrintLib
             typeof(object).GetMethod("Finalize", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(this, null);
             // Finalization is suppressed after the explicit call so the collector does not run
             // Finalize a second time for this object.
-            GC.SuppressFinalize((object)this);
+            GC.SuppressFinalize(this);
         }
     }
     /// <summary>
     /// The source interface names form a list separated by NUL characters and closed by a double
-    /// NUL. Dropping the attribute removes the event mapping for this class. (short)0 is
-    /// ClassInterfaceType.None. Type library flag 32 is TypeLibTypeFlags.FControl, which marks the
-    /// coclass as a control.
+    /// NUL. Dropping the attribute removes the event mapping for this class. TypeLibTypeFlags.FControl
+    /// marks the coclass as a control.
     /// </summary>
     [ComSourceInterfaces("PrintLib.__PrintCell\0\0")]
-    [ClassInterface((short)0)]
+    [ClassInterface(ClassInterfaceType.None)]
     [Guid("5512AF7B-4FEE-4E70-9BD2-96B1ED44BDC0")]
-    [TypeLibType((short)32)]
+    [TypeLibType(TypeLibTypeFlags.FControl)]
     [ComImport]
     public class PrintCellClass : _PrintCell, PrintCell, __PrintCell_Event
     {
