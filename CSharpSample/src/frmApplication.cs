@@ -128,12 +128,12 @@ namespace CSharpSample
 
 			// SetRows and SetCols take counts, but indexes start at 0: max row 9 gives 10 rows and
 			// max col 12 gives 13 columns.
-			PrintCell1.SetRows((short)(intMaxRow+1));
-			PrintCell1.SetCols((short)(intMaxCol+1));
+			PrintCell1.SetRows(intMaxRow+1);
+			PrintCell1.SetCols(intMaxCol+1);
 			PrintCell1.SetUnit((short)(intUnit.Millimeter));
 
 			// set cell border
-			PrintCell1.SetBorder((float)(10.0),(float)(20.0),(float)(10.0),(float)(20.0));
+			PrintCell1.SetBorder(10.0f,20.0f,10.0f,20.0f);
 
 			// set cell width
 			PrintCell1.SetColWidth(0,1200);
@@ -213,14 +213,14 @@ namespace CSharpSample
 			PrintCell1.SetCellText(8,10,"职务",(short)PrintLib.eAlign.CENTER);
 
 			// set font attribte
-			PrintCell1.SetCellFontSize(0,0,(short)22);
+			PrintCell1.SetCellFontSize(0,0,22);
 			PrintCell1.SetCellFontStyle(0,0,(short)PrintLib.FontStyleConstants.BOLD);
         
 			// set cell picture
 			PrintCell1.SetCellPictureFile(1,11,System.Windows.Forms.Application.StartupPath+@"\images\title.ico",(short)PrintLib.ePicture.CENTER);
 
 			//  draw cell grid
-			PrintCell1.DrawGridLine(0,0,intMaxRow,intMaxCol,(short)PrintLib.LineStyleConstants.SOLID,(short)1,(int)(0x000000));
+			PrintCell1.DrawGridLine(0,0,intMaxRow,intMaxCol,(short)PrintLib.LineStyleConstants.SOLID,1,0x000000);
 
 			//    clear cell grid
 			PrintCell1.ClearGridLine(0,0,0,intMaxCol);

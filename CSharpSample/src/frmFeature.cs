@@ -273,58 +273,58 @@ namespace CSharpSample
 		{
 			// 根据选择设置工具条的有效性
 			if (chkToolBar1.Checked==true)
-				PrintCell1.SetToolBarEnabled((short)0,true);
+				PrintCell1.SetToolBarEnabled(0,true);
 			else
-				PrintCell1.SetToolBarEnabled((short)0,false);
+				PrintCell1.SetToolBarEnabled(0,false);
 			if (chkToolBar2.Checked==true)
-				PrintCell1.SetToolBarEnabled((short)1,true);
+				PrintCell1.SetToolBarEnabled(1,true);
 			else
-				PrintCell1.SetToolBarEnabled((short)1,false);
+				PrintCell1.SetToolBarEnabled(1,false);
 			if (chkToolBar3.Checked==true)
-				PrintCell1.SetToolBarEnabled((short)2,true);
+				PrintCell1.SetToolBarEnabled(2,true);
 			else
-				PrintCell1.SetToolBarEnabled((short)2,false);
+				PrintCell1.SetToolBarEnabled(2,false);
 			if (chkToolBar4.Checked==true)
-				PrintCell1.SetToolBarEnabled((short)3,true);
+				PrintCell1.SetToolBarEnabled(3,true);
 			else
-				PrintCell1.SetToolBarEnabled((short)3,false);
+				PrintCell1.SetToolBarEnabled(3,false);
 
 			// 根据选择设置TAB页的有效性
 			if (chkTab1.Checked==true)
-				PrintCell1.SetTabEnabled((short)0,true);
+				PrintCell1.SetTabEnabled(0,true);
 			else
-				PrintCell1.SetTabEnabled((short)0,false);
+				PrintCell1.SetTabEnabled(0,false);
 			if (chkTab2.Checked==true)
-				PrintCell1.SetTabEnabled((short)1,true);
+				PrintCell1.SetTabEnabled(1,true);
 			else
-				PrintCell1.SetTabEnabled((short)1,false);
+				PrintCell1.SetTabEnabled(1,false);
 			if (chkTab3.Checked==true)
-				PrintCell1.SetTabEnabled((short)2,true);
+				PrintCell1.SetTabEnabled(2,true);
 			else
-				PrintCell1.SetTabEnabled((short)2,false);
+				PrintCell1.SetTabEnabled(2,false);
 
 			// 更换TAB页的图标	
 			if (chkIco1.Checked==true)
 			{
 				// Nothing here restores the earlier icons if the box is unchecked on a later
 				// click.
-				PrintCell1.SetTabPictureFile((short)0,System.Windows.Forms.Application.StartupPath+@"\images\306.ico");
-				PrintCell1.SetTabPictureFile((short)1,System.Windows.Forms.Application.StartupPath+@"\images\240.ico");
-				PrintCell1.SetTabPictureFile((short)2,System.Windows.Forms.Application.StartupPath+@"\images\Setting.ico");
+				PrintCell1.SetTabPictureFile(0,System.Windows.Forms.Application.StartupPath+@"\images\306.ico");
+				PrintCell1.SetTabPictureFile(1,System.Windows.Forms.Application.StartupPath+@"\images\240.ico");
+				PrintCell1.SetTabPictureFile(2,System.Windows.Forms.Application.StartupPath+@"\images\Setting.ico");
 			}
 			// 更换工具条的图标
 			if (chkIco2.Checked==true)
 			{
 				// Five toolbar buttons, 0 to 4, get icons, while only 0 to 3 have enable boxes.
 				// The files come from the images folder beside the executable.
-				PrintCell1.SetToolBarPictureFile((short)0,System.Windows.Forms.Application.StartupPath+@"\images\070.ico");
-				PrintCell1.SetToolBarPictureFile((short)1,System.Windows.Forms.Application.StartupPath+@"\images\240.ico");
-				PrintCell1.SetToolBarPictureFile((short)2,System.Windows.Forms.Application.StartupPath+@"\images\left.ico");
-				PrintCell1.SetToolBarPictureFile((short)3,System.Windows.Forms.Application.StartupPath+@"\images\right.ico");
-				PrintCell1.SetToolBarPictureFile((short)4,System.Windows.Forms.Application.StartupPath+@"\images\241.ico");
+				PrintCell1.SetToolBarPictureFile(0,System.Windows.Forms.Application.StartupPath+@"\images\070.ico");
+				PrintCell1.SetToolBarPictureFile(1,System.Windows.Forms.Application.StartupPath+@"\images\240.ico");
+				PrintCell1.SetToolBarPictureFile(2,System.Windows.Forms.Application.StartupPath+@"\images\left.ico");
+				PrintCell1.SetToolBarPictureFile(3,System.Windows.Forms.Application.StartupPath+@"\images\right.ico");
+				PrintCell1.SetToolBarPictureFile(4,System.Windows.Forms.Application.StartupPath+@"\images\241.ico");
 			}
 			// 预览
-			PrintCell1.PreView((short)1);
+			PrintCell1.PreView(1);
 		}
 	}
 }
