@@ -14,7 +14,7 @@ Public Class frmApplication
         Dim i As Integer, j As Integer
         ' These are the last row and column indices, 9 and 12 for the 10 x 13 grid set below.
         ' Change them together with SetRows and SetCols.
-        Dim li_Title_SplitRow As Integer = 9, li_Title_SplitCol As Integer = 12
+        Dim intMaxRow As Integer = 9, intMaxCol As Integer = 12
 
         '设置行列数     
         PrintCell1.SetRows(10)
@@ -44,14 +44,14 @@ Public Class frmApplication
         PrintCell1.SetRowHeight(8, 600)
         PrintCell1.SetRowHeight(9, 3000)
         '合并单元格
-        PrintCell1.MergeCells(0, 0, 0, li_Title_SplitCol)
+        PrintCell1.MergeCells(0, 0, 0, intMaxCol)
 
         PrintCell1.MergeCells(1, 1, 1, 2)
         PrintCell1.MergeCells(1, 3, 1, 4)
         PrintCell1.MergeCells(1, 5, 1, 6)
         PrintCell1.MergeCells(1, 7, 1, 8)
         PrintCell1.MergeCells(1, 9, 1, 10)
-        PrintCell1.MergeCells(1, 11, 4, li_Title_SplitCol)
+        PrintCell1.MergeCells(1, 11, 4, intMaxCol)
 
         PrintCell1.MergeCells(2, 0, 4, 0)
         PrintCell1.MergeCells(2, 1, 2, 10)
@@ -61,20 +61,20 @@ Public Class frmApplication
         PrintCell1.MergeCells(4, 2, 4, 5)
         PrintCell1.MergeCells(4, 7, 4, 10)
 
-        PrintCell1.MergeCells(5, 1, 5, li_Title_SplitCol)
+        PrintCell1.MergeCells(5, 1, 5, intMaxCol)
         PrintCell1.MergeCells(6, 1, 6, 5)
-        PrintCell1.MergeCells(6, 6, 6, li_Title_SplitCol)
+        PrintCell1.MergeCells(6, 6, 6, intMaxCol)
         PrintCell1.MergeCells(6, 0, 7, 0)
         PrintCell1.MergeCells(7, 1, 7, 5)
-        PrintCell1.MergeCells(7, 6, 7, li_Title_SplitCol)
+        PrintCell1.MergeCells(7, 6, 7, intMaxCol)
         PrintCell1.MergeCells(8, 1, 8, 5)
         PrintCell1.MergeCells(8, 6, 8, 9)
-        PrintCell1.MergeCells(8, 10, 8, li_Title_SplitCol)
+        PrintCell1.MergeCells(8, 10, 8, intMaxCol)
 
         PrintCell1.MergeCells(8, 0, 9, 0)
         PrintCell1.MergeCells(9, 1, 9, 5)
         PrintCell1.MergeCells(9, 6, 9, 9)
-        PrintCell1.MergeCells(9, 10, 9, li_Title_SplitCol)
+        PrintCell1.MergeCells(9, 10, 9, intMaxCol)
 
         '设置单元格内容
         '第一列
@@ -109,8 +109,8 @@ Public Class frmApplication
 
         ' Clearing runs after the grid is drawn over the whole table, so that the title row ends
         ' up without lines.
-        PrintCell1.DrawGridLine(0, 0, li_Title_SplitRow, li_Title_SplitCol, 0, 1, 0)
-        PrintCell1.ClearGridLine(0, 0, 0, li_Title_SplitCol)
+        PrintCell1.DrawGridLine(0, 0, intMaxRow, intMaxCol, 0, 1, 0)
+        PrintCell1.ClearGridLine(0, 0, 0, intMaxCol)
         PrintCell1.PreView(1)
 
     End Function

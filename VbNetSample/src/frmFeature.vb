@@ -15,53 +15,52 @@ Public Class frmFeature
     ''' the box is ticked or not.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim iChecked As Boolean = True
         '工具条有效性设置
-        If chkToolBar1.Checked = iChecked Then
+        If chkToolBar1.Checked Then
             PrintCell1.SetToolBarEnabled(0, True)
         Else
             PrintCell1.SetToolBarEnabled(0, False)
         End If
-        If chkToolBar2.Checked = iChecked Then
+        If chkToolBar2.Checked Then
             PrintCell1.SetToolBarEnabled(1, True)
         Else
             PrintCell1.SetToolBarEnabled(1, False)
         End If
-        If chkToolBar3.Checked = iChecked Then
+        If chkToolBar3.Checked Then
             PrintCell1.SetToolBarEnabled(2, True)
         Else
             PrintCell1.SetToolBarEnabled(2, False)
         End If
-        If chkToolBar4.Checked = iChecked Then
+        If chkToolBar4.Checked Then
             PrintCell1.SetToolBarEnabled(3, True)
         Else
             PrintCell1.SetToolBarEnabled(3, False)
         End If
         'TAB页有效性设置
-        If chkTab1.Checked = iChecked Then
+        If chkTab1.Checked Then
             PrintCell1.SetTabEnabled(0, True)
         Else
             PrintCell1.SetTabEnabled(0, False)
         End If
 
-        If chkTab2.Checked = iChecked Then
+        If chkTab2.Checked Then
             PrintCell1.SetTabEnabled(1, True)
         Else
             PrintCell1.SetTabEnabled(1, False)
         End If
-        If chkTab3.Checked = iChecked Then
+        If chkTab3.Checked Then
             PrintCell1.SetTabEnabled(2, True)
         Else
             PrintCell1.SetTabEnabled(2, False)
         End If
         'TAB页图标更换
-        If chkIco1.Checked = iChecked Then
+        If chkIco1.Checked Then
             PrintCell1.SetTabPictureFile(0, Application.StartupPath & "\images\306.ico")
             PrintCell1.SetTabPictureFile(1, Application.StartupPath & "\images\240.ico")
             PrintCell1.SetTabPictureFile(2, Application.StartupPath & "\images\Setting.ico")
         End If
         '工具条图标更换
-        If chkIco2.Checked = iChecked Then
+        If chkIco2.Checked Then
             PrintCell1.SetToolBarPictureFile(0, Application.StartupPath & "\images\070.ico")
             PrintCell1.SetToolBarPictureFile(1, Application.StartupPath & "\images\240.ico")
             PrintCell1.SetToolBarPictureFile(2, Application.StartupPath & "\images\left.ico")

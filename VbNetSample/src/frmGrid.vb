@@ -74,8 +74,6 @@ Partial Public Class frmGrid
     End Function
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim bCheck As Boolean
-        bCheck = True
         Me.PrintCell1.SetHeader("DataGrid表格数据打印演示", "C", "宋体", 18, 0, True, False, False, False)
         Me.PrintCell1.SetHeader("&D", "R", "宋体", 9, 0, False, False, False, False)
         Me.PrintCell1.SetFooter("&P" & "/" & "&S", "C", "宋体", 12, 0, True, False, False, False)
@@ -83,32 +81,32 @@ Partial Public Class frmGrid
         Me.PrintCell1.SetBorder(12, 18, 12, 10)
         ' Reads DataGrid2.DataSource as a DataTable, so a table must already be bound.
         fnInitFillGrid()
-        If chkRow.Checked = bCheck Then
+        If chkRow.Checked Then
             Me.PrintCell1.ShowTopHeader = True
         Else
             Me.PrintCell1.ShowTopHeader = False
         End If
-        If chkCol.Checked = bCheck Then
+        If chkCol.Checked Then
             Me.PrintCell1.ShowLeftHeader = True
         Else
             Me.PrintCell1.ShowLeftHeader = False
         End If
-        If chkRowAlway.Checked = bCheck Then
+        If chkRowAlway.Checked Then
             Me.PrintCell1.ShowTopHeaderAlway = True
         Else
             Me.PrintCell1.ShowTopHeaderAlway = False
         End If
-        If chkWidthCenter.Checked = bCheck Then
+        If chkWidthCenter.Checked Then
             Me.PrintCell1.WidthCenter = True
         Else
             Me.PrintCell1.WidthCenter = False
         End If
-        If chkHeightCenter.Checked = bCheck Then
+        If chkHeightCenter.Checked Then
             Me.PrintCell1.HeightCenter = True
         Else
             Me.PrintCell1.HeightCenter = False
         End If
-        If chkGrid.Checked = bCheck Then
+        If chkGrid.Checked Then
             Me.PrintCell1.ShowGrid = True
             ' GetRows and GetCols are read here, so this must stay after fnInitFillGrid has set
             ' the size.
