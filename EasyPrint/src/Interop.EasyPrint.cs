@@ -4,7 +4,8 @@ using stdole;
 
 namespace EasyPrint {
   /// <summary>
-  /// Declared as a dual interface (dispatchable, non-extensible, dual and hidden), so calls from .NET go through the vtable, not the DispIds. Members must stay in this
+  /// Declared as a dual interface (dispatchable, non-extensible, dual and hidden), so calls from
+  /// .NET go through the vtable, not the DispIds. Members must stay in this
   /// order, because moving or inserting one shifts every later slot and calls land on the wrong
   /// method.
   /// </summary>

@@ -83,8 +83,8 @@ namespace PrintLib
     }
     /// <summary>
     /// The source interface names form a list separated by NUL characters and closed by a double
-    /// NUL. Dropping the attribute removes the event mapping for this class. TypeLibTypeFlags.FControl
-    /// marks the coclass as a control.
+    /// NUL. Dropping the attribute removes the event mapping for this class.
+    /// TypeLibTypeFlags.FControl marks the coclass as a control.
     /// </summary>
     [ComSourceInterfaces("PrintLib.__PrintCell\0\0")]
     [ClassInterface(ClassInterfaceType.None)]
